@@ -164,17 +164,17 @@ Public Class WMSOPView
         End With
 
         With FindGrid
-            ' DataGridView column lookup by name ignores case, so "tranno" and "qty" find the
-            ' TranNo and Qty columns. Renaming a column in the select list breaks these lines.
-            .Columns("tranno").HeaderText = "S.No."
-            .Columns("tranno").Width = 50
+            ' Column lookup by name is case-sensitive under Mono, so the names are spelled as in
+            ' the select list. Renaming a column in the select list breaks these lines.
+            .Columns("TranNo").HeaderText = "S.No."
+            .Columns("TranNo").Width = 50
             .Columns("LocaCode").Width = 80
             .Columns("ItemCode").Width = 80
             .Columns("ItemDesc").Width = 200
             .Columns("BrandDesc").Width = 150
             .Columns("PkngUnit").Width = 60
             .Columns("Qty").Width = 80
-            .Columns("qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("Qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             .Columns("StockTypeDesc").Width = 100
         End With
 
