@@ -31,7 +31,7 @@ fi
 
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
-  if [ ! -e /tmp/.X11-unix/X99 ]; then
+  if ! pgrep -f "Xvfb :99" >/dev/null; then
     Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
     for i in $(seq 30); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
     openbox >/dev/null 2>&1 &
