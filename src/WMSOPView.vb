@@ -178,10 +178,9 @@ Public Class WMSOPView
             .Columns("StockTypeDesc").Width = 100
         End With
 
-        ' When there are no rows the sum is DBNull and the assignment fails. That error is
-        ' swallowed, so tqty keeps its previous text.
+        ' When there are no rows the sum is DBNull, which shows as an empty total.
         On Error Resume Next
-        tqty.Text = dtFindHelpData.Compute("sum(qty)", "")
+        tqty.Text = dtFindHelpData.Compute("sum(qty)", "").ToString
         On Error GoTo 0
     End Sub
 
