@@ -13,16 +13,15 @@ if [ -n "$need" ]; then
 fi
 
 db=$top/.db
-if ! mariadb-admin -S "$db/sock" -uroot ping >/dev/null 2>&1; then
-  fresh=""
+# A server already on the port (another checkout's) is kept and used.
+if ! mariadb-admin -h127.0.0.1 -P3307 ping >/dev/null 2>&1; then
   if [ ! -d "$db/mysql" ]; then
     mkdir -p "$db"
     mariadb-install-db --datadir="$db" --auth-root-authentication-method=normal >/dev/null 2>&1
-    fresh=1
   fi
   /usr/sbin/mariadbd --datadir="$db" --socket="$db/sock" --port=3307 --bind-address=127.0.0.1 --user=root >"$db/server.log" 2>&1 &
   for i in $(seq 60); do mariadb-admin -S "$db/sock" -uroot ping >/dev/null 2>&1 && break; sleep 1; done
-  if [ -n "$fresh" ]; then
+  if ! mariadb -S "$db/sock" -uroot -e "use wmsop" 2>/dev/null; then
     mariadb -S "$db/sock" -uroot -e "CREATE DATABASE wmsop; CREATE USER 'wmsop'@'localhost' IDENTIFIED BY 'wmsop', 'wmsop'@'127.0.0.1' IDENTIFIED BY 'wmsop'; GRANT ALL ON wmsop.* TO 'wmsop'@'localhost', 'wmsop'@'127.0.0.1';"
     mariadb -S "$db/sock" -uroot wmsop <"$top/db/schema.sql"
     mariadb -S "$db/sock" -uroot wmsop <"$top/db/sample.sql"
