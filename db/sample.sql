@@ -2,7 +2,7 @@
 DELETE FROM adbranches; DELETE FROM adsetup; DELETE FROM icitembrands; DELETE FROM icstocktypes;
 DELETE FROM icitems2026; DELETE FROM icloca2026; DELETE FROM wmstran2026;
 INSERT INTO adbranches VALUES (1,'Main Store'),(2,'North Branch');
-INSERT INTO adsetup VALUES (1,1),(2,1);
+INSERT INTO adsetup VALUES (1,2),(2,1);
 INSERT INTO icitembrands VALUES (1,'Acme'),(2,'Zenith');
 INSERT INTO icstocktypes VALUES (1,'Good'),(2,'Damaged');
 INSERT INTO icitems2026 VALUES ('A100','Steel Bolt',1,'BOX'),('A200','Copper Wire',2,'ROLL'),('B300','Rubber Seal',1,'PCS');

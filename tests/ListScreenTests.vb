@@ -191,6 +191,7 @@ Public Class ListScreenTests
                        view.Activate()
                        view.FindItem.Focus()
                        SendKeys.Send("{ENTER}")
-                   End Sub, Nothing, Sub(view) Assert.Equal("branddesc", view.ActiveControl.Name))
+                       Later(Sub(v) Assert.Equal("branddesc", v.ActiveControl.Name))
+                   End Sub)
     End Sub
 End Class
