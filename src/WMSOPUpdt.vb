@@ -292,12 +292,13 @@ Public Class WMSOPUpdt
         If Len(Trim(locacode.Text)) <> 0 Then
             mQuery = "Select * from icloca" & sYearTag & " where brancode=" & Val(brancode.Text) & " and locacode=" & Val(locacode.Text) & " "
             dt = getdata(dsnCompType, dsnCompStr, mQuery)
+            ' An unknown code is warned of, but not when the field is left because the form closes.
             If dt.Rows.Count >= 1 Then
                 locadesc.Text = IIf(IsDBNull(dt.Rows(0).Item("locadesc")) = True, "", dt.Rows(0).Item("locadesc"))
+            ElseIf AddMode >= 1 And Visible Then
+                MsgBox("Invalid Code, Please re-enter correct one!")
+                locacode.Focus()
             End If
-        ElseIf Len(Trim(locacode.Text)) <> 0 And AddMode >= 1 Then
-            MsgBox("Invalid Code, Please re-enter correct one!")
-            locacode.Focus()
         End If
     End Sub
 
@@ -321,12 +322,13 @@ Public Class WMSOPUpdt
         If Len(Trim(itemcode.Text)) <> 0 Then
             mQuery = "Select * from icitems" & sYearTag & " where itemcode='" & SqlText(itemcode.Text) & "' "
             dt = getdata(dsnCompType, dsnCompStr, mQuery)
+            ' An unknown code is warned of, but not when the field is left because the form closes.
             If dt.Rows.Count >= 1 Then
                 itemdesc.Text = IIf(IsDBNull(dt.Rows(0).Item("itemdesc")) = True, "", dt.Rows(0).Item("itemdesc"))
+            ElseIf AddMode >= 1 And Visible Then
+                MsgBox("Invalid Code, Please re-enter correct one!")
+                itemcode.Focus()
             End If
-        ElseIf Len(Trim(itemcode.Text)) <> 0 And AddMode >= 1 Then
-            MsgBox("Invalid Code, Please re-enter correct one!")
-            itemcode.Focus()
         End If
     End Sub
 

@@ -167,6 +167,7 @@ Public Class EntryFormTests
                                       frm.qty.Focus()
                                       seen.Add(frm.itemdesc.Text)
                                   Next
+                                  frm.itemcode.Text = ""
                                   For Each code As String In {"1", "9"}
                                       frm.locacode.Focus()
                                       frm.locacode.Text = code
@@ -177,6 +178,8 @@ Public Class EntryFormTests
                               End Sub)
                        view.BAdd.PerformClick()
                        Assert.Equal({"Steel Bolt", "", "Main Shelf", ""}, seen)
+                       ' An unknown code is warned of when left, and not again when the form closes on it.
+                       Assert.Equal({"Invalid Code, Please re-enter correct one!", "Invalid Code, Please re-enter correct one!"}, Said)
                    End Sub)
     End Sub
 
