@@ -81,7 +81,7 @@ Public Class WMSOPUpdt
         End If
     End Sub
 
-    Private Sub OEUpdtSQT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WMSOPUpdt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' brancode must be filled in by the caller before the form loads, since both the default
         ' location and the reload use it. A missing setup row gives location 0.
         locacode.Text = Val(getitem(dsnCompType, dsnCompStr, "select defaloca as defaloca from adsetup where brancode=" & Val(brancode.Text) & ""))

@@ -63,7 +63,7 @@ Public Class WMSOPView
     End Function
 
 
-    Private Sub ICUpdtOP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WMSOPView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Text = sMenudesc
         ' sAccess is read by position: 1 = add, 2 = edit, 3 = delete, 4 = print. For example,
@@ -196,7 +196,7 @@ Public Class WMSOPView
         Find_Now()
     End Sub
 
-    Private Sub OEUpdtSQT_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub WMSOPView_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 
