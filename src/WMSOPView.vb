@@ -400,12 +400,12 @@ Public Class WMSOPView
     Private Sub cmdSwBranch_Click(sender As Object, e As EventArgs) Handles cmdSwBranch.Click
         ' A branch switch is accepted only when AddMode is not positive.
         If AddMode <= 0 Then
-            Dim loccode As String = ""
-            loccode = HelpShow("brancode", Me.Name, brancode.Text, "brancode", Val(brancode.Text), "")
+            Dim newbrancode As String = ""
+            newbrancode = HelpShow("brancode", Me.Name, brancode.Text, "brancode", Val(brancode.Text), "")
             ' An empty return from HelpShow means nothing was chosen, and the current branch
             ' stays.
-            If Len(Trim(loccode)) > 0 Then
-                brancode.Text = loccode
+            If Len(Trim(newbrancode)) > 0 Then
+                brancode.Text = newbrancode
                 Dim Branch As Integer
                 Branch = Val(brancode.Text)
 
