@@ -31,7 +31,7 @@ Public Class WMSOPUpdt
         Select Case m
             Case Keys.Enter 'WHEN THE USER PRESS ENTER
                 Dim sText As String
-                sText = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                sText = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If sText = "NumericUpDown".ToUpper Then
                     SendKeys.Send("{tab}")
                     Return True
@@ -150,21 +150,20 @@ Public Class WMSOPUpdt
 
     Private Sub cmdsav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSav.Click
         misErrors = Nothing
-        Dim vbMsg1, vbMsg2, vbMsg3 As VariantType
         ' misErrors starts as Nothing, which compares as 0. Each check runs only while no earlier
         ' check has failed, so at most one warning is shown.
         If misErrors <= 0 And Len(Trim(itemcode.Text)) <= 0 Then
-            vbMsg1 = MsgBox("Invalid Item, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Item, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
 
         If misErrors <= 0 And Len(Trim(locacode.Text)) <= 0 Then
-            vbMsg2 = MsgBox("Invalid Location, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Location, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
 
         If misErrors <= 0 And Len(Trim(stocktypedesc.Text)) <= 0 Then
-            vbMsg3 = MsgBox("Invalid Stock Type, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Stock Type, Document cannot be Saved!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors > 0 Then

@@ -41,7 +41,7 @@ Public Class WMSOPView
 
                 ' The active control's type name is compared upper-cased, so the list below must
                 ' also be upper-cased to match.
-                Select Case ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Select Case ActiveControl.GetType.Name.Trim.ToUpper
 
                     Case "NumericUpDown".ToUpper, "TextBox".ToUpper, "RadioButton".ToUpper, "DateTimePicker".ToUpper, "ComboBox".ToUpper, "Checkbox".ToUpper, "TabControl".ToUpper
                         SendKeys.Send("{tab}")
@@ -145,7 +145,6 @@ Public Class WMSOPView
 
         mFindQuery = mFindQuery & "order by a.tranno "
 
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = getdata(dsnCompType, dsnCompStr, mFindQuery)
 
         FindGrid.DataSource = dtFindHelpData.DefaultView
@@ -207,7 +206,6 @@ Public Class WMSOPView
     
     Private Sub BDel_Click(sender As Object, e As EventArgs) Handles BDel.Click
         Dim msg As Object
-        Dim itemcheck As Double
         Dim itemcode As String
         Dim locacode As String
         Dim tranno As Integer
@@ -220,7 +218,6 @@ Public Class WMSOPView
 
         itemcode = ""
         locacode = ""
-        itemcheck = 0
 
         With FindGrid
             tranno = CInt(.CurrentRow.Cells("tranno").Value)
@@ -441,7 +438,6 @@ Public Class WMSOPView
     ''' closing total row.
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
-        Dim mhtmltext As String = ""
         Dim htmlString As New System.Text.StringBuilder()
 
 
@@ -585,9 +581,7 @@ Public Class WMSOPView
         htmlString.Append("</body>")
         htmlString.Append("</html>")
 
-        mhtmltext = htmlString.ToString
-
-        Return mhtmltext
+        Return htmlString.ToString
     End Function
 
    
